@@ -497,6 +497,30 @@ errHelpLable:
         myMenuLabelName = "Help"
     End Sub
 
+    ''' <summary>
+    ''' The File, Help and Desktop labels that myCreatDynLabels makes in place of the designer's
+    ''' name their menu here, before an item of it is clicked.
+    ''' </summary>
+    Private Sub lblFile1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        myMenuLabelName = "File"
+    End Sub
+
+    Private Sub lblHelp1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        myMenuLabelName = "Help"
+    End Sub
+
+    Private Sub lblDesktop1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        myMenuLabelName = "UserDesktop"
+    End Sub
+
+    Private Sub lblDesktop1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        lblFile1_MouseMove(sender, e)
+    End Sub
+
+    Private Sub lblDesktop1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+        lblFile1_MouseLeave(sender, e)
+    End Sub
+
     Private Sub lblHelp1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblHelp1.MouseLeave
         If sender.Font.Bold = (True) Then
             sender.Width = sender.Width - 10

@@ -87,6 +87,8 @@ Partial Friend Class frmMain
     Private ICOprocesses() As Process
     Private icoX As Integer
     Private myicon As IntPtr
+    Public iLabelCnt As Integer
+    Public myRestartClick, MenuClicked As Boolean
 #End Region
     Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
     Dim theicon As Icon
@@ -175,7 +177,7 @@ Partial Friend Class frmMain
     ''' If hWnd2 is 0 the search starts at the first child. Passing the previous result continues
     ''' the search, and 0 is returned when none is left.
     ''' </summary>
-    Private Declare Function FindWindowEx Lib "user32" Alias "FindWindowExA" (ByVal hWnd1 As Integer, ByVal hWnd2 As Integer, ByVal lpsz1 As String, ByVal lpsz2 As String) As Integer
+    Private Declare Function FindWindowEx Lib "user32" Alias "FindWindowExA" (ByVal hWnd1 As Integer, ByVal hWnd2 As Integer, <MarshalAs(UnmanagedType.LPStr)> ByVal lpsz1 As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpsz2 As String) As Integer
     Private Const conSwNormal As Short = 1
     Private Declare Function ShowWindow Lib "user32" (ByVal hWnd As Integer, ByVal nCmdShow As Integer) As Integer
 #End Region
@@ -297,7 +299,7 @@ Partial Friend Class frmMain
     ''' lpnLength carries the buffer size in and the written length out. If the buffer is too short,
     ''' the call fails and lpnLength reports the size required.
     ''' </summary>
-    Private Declare Function WNetGetUserA Lib "mpr" (ByVal lpName As String, ByVal lpUserName As String, ByRef lpnLength As Integer) As Integer
+    Private Declare Function WNetGetUserA Lib "mpr" (<MarshalAs(UnmanagedType.LPStr)> ByVal lpName As String, ByVal lpUserName As String, ByRef lpnLength As Integer) As Integer
 
 
 #End Region
