@@ -188,9 +188,9 @@ L0:
 L0:
         Select Case Err.Number
             ' Error 5 (invalid procedure call) resets the path to the user's desktop and continues
-            ' without a message.
+            ' without a message; before the entry loop there is no entry to reset.
             Case 5
-                myFname = myUsersDesktop & ListBox1.Items.Item((ik - 1))
+                If ik Then myFname = myUsersDesktop & ListBox1.Items.Item((ik - 1))
                 Resume Next
             Case Else
                 MsgBox("FillMenu User's Desktop - Error: " & Err.Number & " " & Err.Description)
