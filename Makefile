@@ -3,12 +3,11 @@
 STUBS = $(CURDIR)/stubs
 BIN = src/bin/Debug/net48
 RUN = env MONO_IOMAP=all LD_LIBRARY_PATH=$(STUBS) PATH=$(STUBS):$(PATH) mono
-XUNIT = $(HOME)/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 
 test:
 	$(MAKE) -C stubs
 	dotnet build tests/tests.vbproj
-	cd tests/bin/Debug/net48 && $(RUN) $(XUNIT) tests.dll -noshadow
+	cd tests/bin/Debug/net48 && $(RUN) xunit.console.exe tests.dll -noshadow
 
 start:
 	$(MAKE) -C stubs

@@ -9,7 +9,7 @@ typedef struct { int32_t left, top, right, bottom; } RECT;
 /* APPBARDATA as the VB declaration lays it out: every field 4 bytes. */
 typedef struct { int32_t cbSize, hWnd, uCallbackMessage, uEdge; RECT rc; int32_t lParam; } APPBARDATA;
 
-enum { ABM_NEW, ABM_REMOVE, ABM_QUERYPOS, ABM_SETPOS, ABM_GETSTATE, ABM_GETTASKBARPOS };
+enum { ABM_NEW, ABM_REMOVE, ABM_QUERYPOS, ABM_SETPOS };
 
 /* libgdiplus, whose image handles Mono's Icon.FromHandle takes. */
 int GdipCreateBitmapFromScan0(int, int, int, int, void *, void **);
@@ -53,10 +53,6 @@ int32_t SHAppBarMessage(uint32_t msg, APPBARDATA *data)
         bar.uEdge = data->uEdge;
         bar.rc = data->rc;
         return 1;
-    case ABM_GETTASKBARPOS:
-        data->rc = bar.rc;
-        data->uEdge = bar.uEdge;
-        return registered;
     default:
         return registered;
     }
