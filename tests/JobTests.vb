@@ -29,12 +29,12 @@ Public Class JobTests
         Dim folder = Directory.CreateDirectory(Path.Combine(Menus, "Tools")).FullName
         Directory.CreateDirectory(Path.Combine(folder, "Sub"))
         File.WriteAllText(Path.Combine(folder, "Mail.lnk"), "")
-        File.WriteAllText(Path.Combine(folder, "notes.txt"), "")
+        File.WriteAllText(Path.Combine(folder, "Old.LNK"), "")
         Dim bar = Start()
         Assert.Empty(ClickLabel(bar, "Tools"))
         Assert.True(bar.ContextMenuStrip1.Visible)
         Dim shown = Items(bar)
-        Assert.Equal({"Mail", "notes.txt"}, shown.Take(2).OrderBy(Function(s) s))
+        Assert.Equal({"Mail", "Old.LNK"}, shown.Take(2).OrderBy(Function(s) s))
         Assert.Equal({"Sub", "-", "Open this Menu's Folder"}, shown.Skip(2))
         Assert.All(bar.ContextMenuStrip1.Items.Cast(Of ToolStripItem)().Take(3), Sub(i) Assert.NotNull(i.Image))
     End Sub
