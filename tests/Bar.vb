@@ -127,3 +127,13 @@ Friend Module Bar
         Return ShowWindow(FindWindowEx(0, 0, "Progman", Nothing), 5) <> 0
     End Function
 End Module
+
+''' <summary>Closes what a test opened and removes the folders it wrote.</summary>
+Public MustInherit Class BarTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseAll()
+        Clean()
+    End Sub
+End Class

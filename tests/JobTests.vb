@@ -1,11 +1,6 @@
 ''' <summary>One test for each job of the bar, driven as a user drives it.</summary>
 Public Class JobTests
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
-        Clean()
-    End Sub
+    Inherits BarTests
 
     <Fact>
     Public Sub Start_FirstRunFillsTheTopOfTheScreen()

@@ -1,11 +1,6 @@
 ''' <summary>The rules, branches and error paths that the jobs rest on.</summary>
 Public Class RuleTests
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
-        Clean()
-    End Sub
+    Inherits BarTests
 
     <Fact>
     Public Sub MenuTxt_IsReadUpToItsFirstEmptyLine()
