@@ -115,8 +115,13 @@ Friend Module Bar
 
     ''' <summary>Whether the script ran, waiting for it a while.</summary>
     Public Function Ran(ByVal file As String) As Boolean
+        Return Appears(file & ".ran")
+    End Function
+
+    ''' <summary>Whether the file appears within five seconds.</summary>
+    Public Function Appears(ByVal file As String) As Boolean
         For i = 1 To 100
-            If IO.File.Exists(file & ".ran") Then Return True
+            If IO.File.Exists(file) Then Return True
             Threading.Thread.Sleep(50)
         Next
         Return False

@@ -156,10 +156,7 @@ Public Class JobTests
         Mouse(bar.lblTime, "OnMouseMove")
         Assert.Equal(FormatDateTime(Today, DateFormat.LongDate), bar.ToolTip1.GetToolTip(bar.lblTime))
         Click(bar.lblTime)
-        For i = 1 To 100
-            If File.Exists(log) Then Exit For
-            Threading.Thread.Sleep(50)
-        Next
+        Assert.True(Appears(log))
         Assert.Equal("shell32.dll,Control_RunDLL timedate.cpl", File.ReadAllText(log).Trim())
     End Sub
 
