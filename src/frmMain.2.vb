@@ -160,16 +160,19 @@ Again:
                 myFirstMenuLeft = myCreatedLabels.Left
             End If
             ' The bar must keep 50 pixels free before txtCmdLine. On overflow, menu.txt opens in
-            ' its associated program, this waits for that program to exit, then the whole bar is
-            ' rebuilt from Again with the edited file.
+            ' its associated program, this waits for that program to exit (an editor that takes
+            ' the file into its running instance starts no process, and then the message above is
+            ' the wait), then the whole bar is rebuilt from Again with the edited file.
             If myCreatedLabels.Left + myCreatedLabels.Width + 50 > txtCmdLine.Left Then
                 MsgBox("Too many Menu Labels, please remove one.")
                 myfile2.Close()
                 Dim strmyFileNamepath As String = My.Application.Info.DirectoryPath & "\Config\menu.txt"
                 Dim myprocess As Process
                 myprocess = Process.Start(strmyFileNamepath)
-                myprocess.WaitForExit()
-                myprocess.Close()
+                If myprocess IsNot Nothing Then
+                    myprocess.WaitForExit()
+                    myprocess.Close()
+                End If
                 GoTo Again
             Else
             End If
@@ -356,6 +359,8 @@ MyErr:
             End If
 
             ContextMenuStrip1.Items.Item(x - 1).Image = ic.ToBitmap
+            ' The item keeps its own bitmap, so the shell's icon is released.
+            DestroyIcon(fileInfoData.hIcon)
             ' The item's Name holds the full path, while its Text may lack the .lnk extension.
             ContextMenuStrip1.Items.Item(x - 1).Name = myFname
         Next x

@@ -87,6 +87,7 @@ Partial Friend Class frmMain
             ' the loop and each pass adds exactly one item, so menu and listbox indexes stay in
             ' step.
             ContextMenuStrip1.Items.Item((ik - 1)).Image = fIcon.ToBitmap
+            DestroyIcon(sh.hIcon)
             ' The item's Name carries the full path of the entry; its display text is only the
             ' file name.
             ContextMenuStrip1.Items.Item((ik - 1)).Name = myFname
@@ -164,6 +165,7 @@ L0:
             lIcon = SHGetFileInfo(myFname, 0, sh, Marshal.SizeOf(sh), (SHGFI.Icon Or SHGFI.SmallIcon))
             fIcon = System.Drawing.Icon.FromHandle(sh.hIcon)
             ImageList1.Images.Add(fIcon)
+            DestroyIcon(sh.hIcon)
             lIcon = SHGetFileInfo(myFname, 0, sh, Marshal.SizeOf(sh), (SHGFI.Icon Or SHGFI.SmallIcon))
             fIcon = System.Drawing.Icon.FromHandle(sh.hIcon)
             If sCurrDir Like ("*.lnk") Then
@@ -174,6 +176,7 @@ L0:
                 ContextMenuStrip1.Items.Add(sCurrDir)
             End If
             ContextMenuStrip1.Items.Item((ik - 1)).Image = fIcon.ToBitmap
+            DestroyIcon(sh.hIcon)
             ContextMenuStrip1.Items.Item((ik - 1)).Name = myFname
 
         Next
@@ -231,7 +234,7 @@ L0:
             Dim [Char] As String
             [Char] = VB.Mid(strFilename, Pos, 1)
             If [Char] = "." Then
-                Extension = VB.Left(strFilename, Pos - 1)
+                Extension = VB.Mid(strFilename, Pos + 1)
                 Exit For
             End If
         Next

@@ -18,6 +18,8 @@ Partial Friend Class frmMain
 		Static Lock As Boolean
 		Dim retVal As Integer
 		
+		' The shell's callback (uCallbackMessage 512, a mouse move) carries its message in X, in pixels.
+		Msg = VB6.TwipsToPixelsX(X)
 		If Not Lock Then
 			
 			bAutoHide = False

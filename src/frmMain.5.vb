@@ -237,12 +237,15 @@ myMenuCommands:
                 Dim strFileName As String
                 strFileName = My.Application.Info.DirectoryPath & "\Config\menu.txt"
                 ' Starting a .txt opens the associated editor. WaitForExit blocks this form until
-                ' the editor closes, so the labels are rebuilt only from the saved file.
+                ' the editor closes, so the labels are rebuilt only from the saved file. An editor
+                ' that takes the file into its running instance starts no process to wait for.
                 Dim myProc As Process = Process.Start(strFileName)
-                'wait for exit, then routine is resumed, or immediately!
-                myProc.WaitForExit()
-                'close the process
-                myProc.Close()
+                If myProc IsNot Nothing Then
+                    'wait for exit, then routine is resumed, or immediately!
+                    myProc.WaitForExit()
+                    'close the process
+                    myProc.Close()
+                End If
                 Call myCreatDynLabels()
 
             ' Matches an item whose caption is the current user name.
@@ -589,25 +592,25 @@ errHelpLable:
             ContextMenuStrip1.Items.Remove(i)
         Next i
 
-        'We need to get windows directory
-        '/Documents and Settings/UserName/Desktop/
+        'We need to get the profiles' folders, on whatever drive and under whatever name
+        '%USERPROFILE%\Desktop\ and %ALLUSERSPROFILE%\Desktop\
 
         If Environment.UserDomainName = "" Then
 
             ' Every desktop path ends in "\" because ItemClicked appends the item text directly to
             ' it.
-            myUsersDesktop = "C:\Documents and Settings\" & UserName & "\Desktop\"
-            myAllUsersDesktop = "C:\Documents and Settings\All Users\Desktop\"
+            myUsersDesktop = Environ("USERPROFILE") & "\Desktop\"
+            myAllUsersDesktop = Environ("ALLUSERSPROFILE") & "\Desktop\"
 
         Else
             Dim bExists As Boolean = IO.Directory.Exists("C:\Documents and Settings\" & UserName & "." & Environment.UserDomainName & "\Desktop\")
             If bExists Then
                 myUsersDesktop = "C:\Documents and Settings\" & UserName & "." & Environment.UserDomainName & "\Desktop\"
             Else
-                myUsersDesktop = "C:\Documents and Settings\" & UserName & "\Desktop\"
+                myUsersDesktop = Environ("USERPROFILE") & "\Desktop\"
             End If
 
-            myAllUsersDesktop = "C:\Documents and Settings\All Users\Desktop\"
+            myAllUsersDesktop = Environ("ALLUSERSPROFILE") & "\Desktop\"
 
         End If
 

@@ -225,7 +225,7 @@ Partial Friend Class frmMain
     Private Const KEY_QUERY_VALUE As Short = &H1S
     Private Const SYNCHRONIZE As Integer = &H100000
     Private Const STANDARD_RIGHTS_READ As Integer = &H20000
-    Private Const KEY_READ As Boolean = ((STANDARD_RIGHTS_READ Or _
+    Private Const KEY_READ As Integer = ((STANDARD_RIGHTS_READ Or _
        KEY_QUERY_VALUE Or KEY_ENUMERATE_SUB_KEYS Or KEY_NOTIFY) And _
        (Not SYNCHRONIZE))
 #End Region

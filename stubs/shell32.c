@@ -11,24 +11,20 @@ typedef struct { int32_t cbSize, hWnd, uCallbackMessage, uEdge; RECT rc; int32_t
 
 enum { ABM_NEW, ABM_REMOVE, ABM_QUERYPOS, ABM_SETPOS };
 
-/* libgdiplus, whose image handles Mono's Icon.FromHandle takes. */
-int GdipCreateBitmapFromScan0(int, int, int, int, void *, void **);
-int GdipCreateHICONFromBitmap(void *, void **);
-int GdipDisposeImage(void *);
+/* user32, which makes the icons; the caller destroys each with DestroyIcon. */
+void *CreateIcon(void *, int32_t, int32_t, uint8_t, uint8_t, const uint8_t *, const uint8_t *);
 
 static APPBARDATA bar;      /* the one registered appbar */
 static int registered;
 
 intptr_t SHGetFileInfo(const char *path, uint32_t attrs, SHFILEINFO *info, uint32_t size, uint32_t flags)
 {
-    void *bmp = NULL, *icon = NULL;
+    static uint8_t mask[16 * 16 / 8], pixels[16 * 16 * 4];     /* transparent */
     fprintf(stderr, "SHGetFileInfo(\"%s\", 0x%x, %u, 0x%x)\n", path, attrs, size, flags);
     memset(info, 0, sizeof *info);
     /* a blank 16x16 icon, 32 bits ARGB */
-    if (GdipCreateBitmapFromScan0(16, 16, 0, 0x26200A, NULL, &bmp) || GdipCreateHICONFromBitmap(bmp, &icon))
+    if (!(info->hIcon = CreateIcon(NULL, 16, 16, 1, 32, mask, pixels)))
         return 0;
-    GdipDisposeImage(bmp);
-    info->hIcon = icon;
     snprintf(info->szDisplayName, sizeof info->szDisplayName, "%s", strrchr(path, '\\') ? strrchr(path, '\\') + 1 : path);
     return 1;
 }

@@ -9,9 +9,44 @@ typedef struct { int32_t left, top, right, bottom; } RECT;
 
 enum { SM_CXSCREEN, SM_CYSCREEN };
 enum { SW_HIDE = 0 };
+enum { GR_GDIOBJECTS, GR_USEROBJECTS };
 #define PROGMAN 0x10010     /* the desktop window's handle */
 
+/* libgdiplus, whose image handles Mono's Icon.FromHandle takes as icons. */
+int GdipCreateBitmapFromScan0(int, int, int, int, void *, void **);
+int GdipCreateHICONFromBitmap(void *, void **);
+int GdipDisposeImage(void *);
+
 static int progmanVisible = 1;
+static uint32_t icons;      /* icons made by CreateIcon and not yet destroyed */
+
+/* Takes 32-bit ARGB pixels; the AND mask is left out, since the alpha channel masks them. */
+void *CreateIcon(void *instance, int32_t width, int32_t height, uint8_t planes, uint8_t bitsPixel,
+                 const uint8_t *andBits, const uint8_t *xorBits)
+{
+    void *bmp = NULL, *icon = NULL;
+    fprintf(stderr, "CreateIcon(%d, %d, %d, %d)\n", width, height, planes, bitsPixel);
+    if (bitsPixel != 32 || GdipCreateBitmapFromScan0(width, height, width * 4, 0x26200A, (void *)xorBits, &bmp))
+        return NULL;
+    if (GdipCreateHICONFromBitmap(bmp, &icon) == 0) icons++;
+    GdipDisposeImage(bmp);
+    return icon;
+}
+
+int32_t DestroyIcon(void *icon)
+{
+    fprintf(stderr, "DestroyIcon(%p)\n", icon);
+    if (!icon || GdipDisposeImage(icon)) return 0;
+    icons--;
+    return 1;
+}
+
+/* Icons are user objects; this process holds no GDI objects of its own. */
+uint32_t GetGuiResources(intptr_t process, uint32_t flags)
+{
+    fprintf(stderr, "GetGuiResources(%ld, %u)\n", (long)process, flags);
+    return flags == GR_USEROBJECTS ? icons : 0;
+}
 
 int32_t FindWindowExA(int32_t parent, int32_t after, const char *cls, const char *title)
 {

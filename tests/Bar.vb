@@ -14,6 +14,7 @@ Friend Module Bar
 
     Private Declare Function FindWindowEx Lib "user32" Alias "FindWindowExA" (ByVal hWnd1 As Integer, ByVal hWnd2 As Integer, ByVal lpsz1 As String, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpsz2 As String) As Integer
     Private Declare Function ShowWindow Lib "user32" (ByVal hWnd As Integer, ByVal nCmdShow As Integer) As Integer
+    Private Declare Function GetGuiResources Lib "user32" (ByVal hProcess As IntPtr, ByVal uiFlags As Integer) As Integer
 
     ''' <summary>Leaves the folders as a later run finds them, with this menu.txt and theme.</summary>
     Public Sub Prepare(ByVal menu As String, Optional ByVal hideDT As String = "False")
@@ -28,6 +29,9 @@ Friend Module Bar
     Public Sub Clean()
         For Each folder In {Menus, Config, Desktops}
             If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        Next
+        For Each profile In {"USERPROFILE", "ALLUSERSPROFILE"}
+            Environment.SetEnvironmentVariable(profile, Nothing)
         Next
         DesktopWasShown()
     End Sub
@@ -125,6 +129,11 @@ Friend Module Bar
             Threading.Thread.Sleep(50)
         Next
         Return False
+    End Function
+
+    ''' <summary>The icons (user objects) that the program holds.</summary>
+    Public Function IconsHeld() As Integer
+        Return GetGuiResources(Process.GetCurrentProcess().Handle, 1)
     End Function
 
     ''' <summary>Whether the desktop window (Progman) was shown; shows it again.</summary>

@@ -16,6 +16,13 @@ Public Class JobTests
         Assert.Equal({"File", "Desktop", "TestMenu", "Help"}, Labels(bar))
         Assert.True(LabelOf(bar, "Help").Right < bar.txtCmdLine.Left)
         Assert.True(bar.txtCmdLine.Right < bar.lblTime.Left)
+        ' A mouse move over the bar is no message from the shell: the appbar is left as it is.
+        Dim barData = GetType(frmMain).GetField("BarData", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim data As APPBARDATA = barData.GetValue(bar)
+        data.rc.Bottom = 0
+        barData.SetValue(bar, data)
+        Raise(bar, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 100, 10, 0))
+        Assert.Equal(0, CType(barData.GetValue(bar), APPBARDATA).rc.Bottom)
     End Sub
 
     <Fact>
@@ -26,7 +33,9 @@ Public Class JobTests
         File.WriteAllText(Path.Combine(folder, "Mail.lnk"), "")
         File.WriteAllText(Path.Combine(folder, "Old.LNK"), "")
         Dim bar = Start()
+        Dim icons = IconsHeld()
         Assert.Empty(ClickLabel(bar, "Tools"))
+        Assert.Equal(icons, IconsHeld())
         Assert.True(bar.ContextMenuStrip1.Visible)
         Dim shown = Items(bar)
         Assert.Equal({"Mail", "Old.LNK"}, shown.Take(2).OrderBy(Function(s) s))
@@ -87,18 +96,15 @@ Public Class JobTests
     <Fact>
     Public Sub DesktopMenu_ListsBothDesktopsAndHidesTheIcons()
         Prepare("Tools")
-        Dim allUsers = Directory.CreateDirectory(Path.Combine(Desktops, "All Users")).FullName
-        Dim user = Directory.CreateDirectory(Path.Combine(Desktops, "User")).FullName
+        ' The desktops are found from the profiles' folders, wherever those are.
+        Environment.SetEnvironmentVariable("ALLUSERSPROFILE", Path.Combine(Desktops, "All Users"))
+        Environment.SetEnvironmentVariable("USERPROFILE", Path.Combine(Desktops, "User.Domain"))
+        Dim allUsers = Directory.CreateDirectory(Path.Combine(Desktops, "All Users", "Desktop")).FullName
+        Dim user = Directory.CreateDirectory(Path.Combine(Desktops, "User.Domain", "Desktop")).FullName
         File.WriteAllText(Path.Combine(allUsers, "Shared.lnk"), "")
         Dim notepad = Runnable(Path.Combine(user, "Notepad.lnk"))
         Dim bar = Start()
-        bar.myAllUsersDesktop = allUsers & "\"
-        bar.myUsersDesktop = user & "\"
-        Assert.Empty(Answering(Sub()
-                                   bar.myFillMenuAllUsersDesktop()
-                                   bar.myFillMenuUserDesktop()
-                               End Sub))
-        Mouse(LabelOf(bar, "Desktop"), "OnMouseUp")
+        Assert.Empty(ClickLabel(bar, "Desktop"))
         Assert.Equal({"Shared", "Notepad", "-", "Hide Desktop icons (Default)", "Show Desktop icons", "-", "Open this Menu's Folder"}, Items(bar))
         Assert.Empty(ClickItem(bar, "Notepad"))
         Assert.True(Ran(notepad))

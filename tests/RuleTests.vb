@@ -84,6 +84,15 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub Extension_IsThePartAfterTheLastDot()
+        Dim extension As String = Nothing
+        Using bar As New frmMain
+            Answering(Sub() extension = bar.Extension("Setup.1.exe"))
+        End Using
+        Assert.Equal("exe", extension)
+    End Sub
+
+    <Fact>
     Public Sub CommandBox_UnknownProgramShowsTheError()
         Prepare("Tools")
         Dim bar = Start()
