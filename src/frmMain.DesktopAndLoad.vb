@@ -408,7 +408,7 @@ L0:
                 retval = SHAppBarMessage(ABM_SETPOS, BarData)
                 ' Top - 75 places the 25 px window above the screen edge, out of sight, until a
                 ' later SetPos shows it.
-                retval = SetWindowPos(BarData.hWnd, HWND_TOP, BarData.rc.Left_Renamed, BarData.rc.Top - 75, BarData.rc.Right_Renamed - BarData.rc.Left_Renamed, 25, SWP_NOACTIVATE)
+                retval = SetWindowPos(BarData.hWnd, HWND_TOP, BarData.rc.Left, BarData.rc.Top - 75, BarData.rc.Right - BarData.rc.Left, 25, SWP_NOACTIVATE)
 
                 If myRestartClick = False Then
                     bAutoHide = False
@@ -442,7 +442,7 @@ L0:
                                 If retval = 0 Then
                                     bAutoHide = False
                                 Else
-                                    retval = SetWindowPos(BarData.hWnd, HWND_TOP, BarData.rc.Left_Renamed, BarData.rc.Top - 42, BarData.rc.Right_Renamed - BarData.rc.Left_Renamed, 25, SWP_NOACTIVATE)
+                                    retval = SetWindowPos(BarData.hWnd, HWND_TOP, BarData.rc.Left, BarData.rc.Top - 42, BarData.rc.Right - BarData.rc.Left, 25, SWP_NOACTIVATE)
                                 End If
                             End If
 
@@ -450,7 +450,7 @@ L0:
                                 ' Reserves 30 px, the same height the form was given in SetBounds.
                                 BarData.rc.Bottom = BarData.rc.Top + 30
                                 retval = SHAppBarMessage(ABM_SETPOS, BarData)
-                                retval = SetWindowPos(BarData.hWnd, HWND_TOP, BarData.rc.Left_Renamed, BarData.rc.Top, BarData.rc.Right_Renamed - BarData.rc.Left_Renamed, 30, SWP_NOACTIVATE)
+                                retval = SetWindowPos(BarData.hWnd, HWND_TOP, BarData.rc.Left, BarData.rc.Top, BarData.rc.Right - BarData.rc.Left, 30, SWP_NOACTIVATE)
                             End If
 
                         Case 2
@@ -463,7 +463,7 @@ L0:
 
                 BarData.rc.Bottom = BarData.rc.Top
                 retval = SHAppBarMessage(ABM_SETPOS, BarData)
-                retval = SetWindowPos(BarData.hWnd, HWND_TOP, BarData.rc.Left_Renamed, BarData.rc.Top - 75, BarData.rc.Right_Renamed - BarData.rc.Left_Renamed, 25, SWP_NOACTIVATE)
+                retval = SetWindowPos(BarData.hWnd, HWND_TOP, BarData.rc.Left, BarData.rc.Top - 75, BarData.rc.Right - BarData.rc.Left, 25, SWP_NOACTIVATE)
                 If myRestartClick = False Then
                     bAutoHide = False
                     Dim myButtonInput As Object
@@ -490,7 +490,7 @@ L0:
                                 If retval = 0 Then
                                     bAutoHide = False
                                 Else
-                                    retval = SetWindowPos(BarData.hWnd, HWND_TOP, BarData.rc.Left_Renamed, BarData.rc.Top - 42, BarData.rc.Right_Renamed - BarData.rc.Left_Renamed, 25, SWP_NOACTIVATE)
+                                    retval = SetWindowPos(BarData.hWnd, HWND_TOP, BarData.rc.Left, BarData.rc.Top - 42, BarData.rc.Right - BarData.rc.Left, 25, SWP_NOACTIVATE)
                                 End If
                             End If
 
@@ -498,7 +498,7 @@ L0:
                                 ' This branch reserves 32 px; the 6.0 branch reserves 30 px.
                                 BarData.rc.Bottom = BarData.rc.Top + 32
                                 retval = SHAppBarMessage(ABM_SETPOS, BarData)
-                                retval = SetWindowPos(BarData.hWnd, HWND_TOP, BarData.rc.Left_Renamed, BarData.rc.Top, BarData.rc.Right_Renamed - BarData.rc.Left_Renamed, 32, SWP_NOACTIVATE)
+                                retval = SetWindowPos(BarData.hWnd, HWND_TOP, BarData.rc.Left, BarData.rc.Top, BarData.rc.Right - BarData.rc.Left, 32, SWP_NOACTIVATE)
                             End If
                         Case 2
                             Beep()

@@ -50,12 +50,12 @@ Partial Friend Class frmMain
 					' cleared and the next statement falls back to a normal 30-pixel bar.
 					' Otherwise the window is parked 42 pixels above the reserved top and is 25
 					' pixels high, so only the reserved strip stays on screen.
-					If retVal = 0 Then bAutoHide = False Else retVal = SetWindowPos(BarData.hWnd, 0, BarData.rc.Left_Renamed, BarData.rc.Top - 42, BarData.rc.Right_Renamed - BarData.rc.Left_Renamed, 25, &H10)
+					If retVal = 0 Then bAutoHide = False Else retVal = SetWindowPos(BarData.hWnd, 0, BarData.rc.Left, BarData.rc.Top - 42, BarData.rc.Right - BarData.rc.Left, 25, &H10)
 				End If
 				' This reserves a 30-pixel strip from the returned Top, then moves and sizes the
 				' window to exactly that strip. For example, Left 0 and Right 1280 give a window
 				' 1280 wide and 30 high.
-				If Not bAutoHide Then BarData.rc.Bottom = BarData.rc.Top + 30 : retVal = SHAppBarMessage(ABM_SETPOS, BarData) : retVal = SetWindowPos(BarData.hWnd, 0, BarData.rc.Left_Renamed, BarData.rc.Top, BarData.rc.Right_Renamed - BarData.rc.Left_Renamed, 30, &H10)
+				If Not bAutoHide Then BarData.rc.Bottom = BarData.rc.Top + 30 : retVal = SHAppBarMessage(ABM_SETPOS, BarData) : retVal = SetWindowPos(BarData.hWnd, 0, BarData.rc.Left, BarData.rc.Top, BarData.rc.Right - BarData.rc.Left, 30, &H10)
 				
 			Case 2
 				Beep()

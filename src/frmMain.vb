@@ -291,7 +291,7 @@ Partial Friend Class frmMain
     ''' SourceConstantAlpha and AlphaFormat, low byte first. For half transparency, 128 goes in the
     ''' third byte: 128 * &amp;H10000 = &amp;H800000.
     ''' </summary>
-    Private Declare Function AlphaBlend Lib "msimg32" (ByVal hDestDC As Integer, ByVal X As Integer, ByVal Y As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal hSrcDC As Integer, ByVal xSrc As Integer, ByVal ySrc As Integer, ByVal WidthSrc As Integer, ByVal HeightSrc As Integer, ByVal dreamAKA As Integer) As Boolean
+    Private Declare Function AlphaBlend Lib "msimg32" (ByVal hDestDC As Integer, ByVal X As Integer, ByVal Y As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal hSrcDC As Integer, ByVal xSrc As Integer, ByVal ySrc As Integer, ByVal WidthSrc As Integer, ByVal HeightSrc As Integer, ByVal blendFunction As Integer) As Boolean
 #End Region
 #End Region
 #Region "Get Username"

@@ -47,9 +47,9 @@ Module modWin32
 
 #Region "AppBar Declarations"
     Public Structure RECT
-        Public Left_Renamed As Integer
+        Public Left As Integer
         Public Top As Integer
-        Public Right_Renamed As Integer
+        Public Right As Integer
         Public Bottom As Integer
     End Structure
 
