@@ -418,7 +418,7 @@ L0:
 
                         Case 6
 
-                            retval = SHAppBarMessage(6, BarData)
+                            retval = SHAppBarMessage(ABM_ACTIVATE, BarData)
                         Case 71
 
                             retval = SHAppBarMessage(ABM_WINDOWPOSCHANGED, BarData)
@@ -471,7 +471,7 @@ L0:
                     Select Case myButtonInput
 
                         Case 6
-                            retval = SHAppBarMessage(6, BarData)
+                            retval = SHAppBarMessage(ABM_ACTIVATE, BarData)
                         Case 71
 
                             retval = SHAppBarMessage(ABM_WINDOWPOSCHANGED, BarData)

@@ -28,7 +28,7 @@ Partial Friend Class frmMain
 				retVal = SHAppBarMessage(ABM_ACTIVATE, BarData)
 				
 			Case 71
-				retVal = SHAppBarMessage(9, BarData)
+				retVal = SHAppBarMessage(ABM_WINDOWPOSCHANGED, BarData)
 				
 			Case 0
 				' The proposal starts as the whole screen. Because the bar sits on ABE_TOP, only
@@ -50,12 +50,12 @@ Partial Friend Class frmMain
 					' cleared and the next statement falls back to a normal 30-pixel bar.
 					' Otherwise the window is parked 42 pixels above the reserved top and is 25
 					' pixels high, so only the reserved strip stays on screen.
-					If retVal = 0 Then bAutoHide = False Else retVal = SetWindowPos(BarData.hWnd, 0, BarData.rc.Left, BarData.rc.Top - 42, BarData.rc.Right - BarData.rc.Left, 25, &H10)
+					If retVal = 0 Then bAutoHide = False Else retVal = SetWindowPos(BarData.hWnd, HWND_TOP, BarData.rc.Left, BarData.rc.Top - 42, BarData.rc.Right - BarData.rc.Left, 25, SWP_NOACTIVATE)
 				End If
 				' This reserves a 30-pixel strip from the returned Top, then moves and sizes the
 				' window to exactly that strip. For example, Left 0 and Right 1280 give a window
 				' 1280 wide and 30 high.
-				If Not bAutoHide Then BarData.rc.Bottom = BarData.rc.Top + 30 : retVal = SHAppBarMessage(ABM_SETPOS, BarData) : retVal = SetWindowPos(BarData.hWnd, 0, BarData.rc.Left, BarData.rc.Top, BarData.rc.Right - BarData.rc.Left, 30, &H10)
+				If Not bAutoHide Then BarData.rc.Bottom = BarData.rc.Top + 30 : retVal = SHAppBarMessage(ABM_SETPOS, BarData) : retVal = SetWindowPos(BarData.hWnd, HWND_TOP, BarData.rc.Left, BarData.rc.Top, BarData.rc.Right - BarData.rc.Left, 30, SWP_NOACTIVATE)
 				
 			Case 2
 				Beep()
@@ -393,11 +393,11 @@ Item_Error:
         lblTime.Text = Now.ToShortTimeString
         ' The setting is compared as text, so only the exact string "True" hides the desktop.
         If My.Settings.HideDT = "True" Then
-            ' "Progman" is the window class of the desktop. Hiding it with ShowWindow 0 hides the
+            ' "Progman" is the window class of the desktop. Hiding it with SW_HIDE hides the
             ' desktop icons. Because this runs on every tick, the window is hidden again if it
             ' comes back.
             res = FindWindowEx(0, 0, "Progman", Nothing)
-            ShowWindow(res, 0)
+            ShowWindow(res, SW_HIDE)
         End If
         Exit Sub
 Time_Error:
@@ -427,7 +427,7 @@ Time_Error:
         ' Key code 13 is Enter. The typed text goes to Process.Start, so it can be a program,
         ' document, folder or URL. An empty or unknown name raises an error, which goes to
         ' Run_Error.
-        If KeyAscii = "13" Then
+        If KeyAscii = Keys.Enter Then
             sRunFile = txtCmdLine.Text
             System.Diagnostics.Process.Start(sRunFile)
         End If

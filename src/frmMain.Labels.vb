@@ -378,7 +378,7 @@ myErr:
         ContextMenuStrip1.Show(Me, New Point(Me.Left, Me.Top))
         Exit Sub
         On Error Resume Next
-        ShellExecute(0, Nothing, myFPath, Nothing, Nothing, 1)
+        ShellExecute(0, Nothing, myFPath, Nothing, Nothing, SW_SHOWNORMAL)
 
 
     End Sub

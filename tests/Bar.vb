@@ -138,7 +138,7 @@ Friend Module Bar
 
     ''' <summary>Whether the desktop window (Progman) was shown; shows it again.</summary>
     Public Function DesktopWasShown() As Boolean
-        Return ShowWindow(FindWindowEx(0, 0, "Progman", Nothing), 5) <> 0
+        Return ShowWindow(FindWindowEx(0, 0, "Progman", Nothing), SW_SHOW) <> 0
     End Function
 End Module
 
