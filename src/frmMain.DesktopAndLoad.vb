@@ -15,9 +15,9 @@ Partial Friend Class frmMain
 
     Public Sub myFillMenuAllUsersDesktop()
 
-        ' With On Error GoTo L0 and Resume Next, a failing step shows a message and the fill goes
-        ' on with the next statement, so one bad entry does not stop the menu.
-        On Error GoTo L0
+        ' With On Error GoTo FillErr and Resume Next, a failing step shows a message and the fill
+        ' goes on with the next statement, so one bad entry does not stop the menu.
+        On Error GoTo FillErr
         Dim xx As Object
         Dim mypath As String
         Dim thedir() As String
@@ -104,7 +104,7 @@ Partial Friend Class frmMain
 
         Exit Sub
 
-L0:
+FillErr:
         ' Every error number ends in the same message and resumes.
         Select Case Err.Number
             Case Else
@@ -118,7 +118,7 @@ L0:
     ''' desktop gets its path from the shared desktop.
     ''' </summary>
     Public Sub myFillMenuUserDesktop()
-        On Error GoTo L0
+        On Error GoTo FillErr
         Dim xx As Object
         Dim mypath As String
         Dim thedir() As String
@@ -188,7 +188,7 @@ L0:
         ContextMenuStrip1.Items.Add("Open this Menu's Folder")
 
         Exit Sub
-L0:
+FillErr:
         Select Case Err.Number
             ' Error 5 (invalid procedure call) resets the path to the user's desktop and continues
             ' without a message; before the entry loop there is no entry to reset.
@@ -307,7 +307,7 @@ L0:
 
 
     Private Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        On Error GoTo L2
+        On Error GoTo LoadErr
         myFileExit = False
         Dim retval As Integer
 
@@ -540,7 +540,7 @@ L0:
 
 
 ' Error 5 is passed over silently; any other error is shown, and Load carries on either way.
-L2:
+LoadErr:
         Select Case Err.Number
 
             Case 5
