@@ -335,7 +335,7 @@ MyErr:
             ImageList1.Images.Clear()
 
             Dim iconindex As Integer = 0
-            myFname = "" & My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & (ListBox1.Items(x - 1))
+            myFname = My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & (ListBox1.Items(x - 1))
 
             Dim FileNameForSave As String = myFname
             ' Asks the shell for the small icon of each file or folder, so shortcuts show their

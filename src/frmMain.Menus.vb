@@ -33,20 +33,20 @@ Partial Class frmMain
                 ' The desktop lookup order is: an exact file on the user desktop, then name.lnk on
                 ' the user desktop, then name.lnk on the all-users desktop, then a folder on the
                 ' user desktop. Anything else is started from the all-users desktop unchecked.
-                myFileName = myUsersDesktop & e.ClickedItem.Text.ToString
+                myFileName = myUsersDesktop & e.ClickedItem.Text
                 Dim myFileDt As Boolean = True
 
                 bolmyFileDt = IO.File.Exists(myFileName)
                 bolmyFUrl = IO.File.Exists(myFileName & ".URL")
                 If bolmyFileDt = False Then
-                    myFileName = myUsersDesktop & e.ClickedItem.Text.ToString & ".lnk"
+                    myFileName = myUsersDesktop & e.ClickedItem.Text & ".lnk"
                     Dim bolmyFileAll As Boolean = IO.File.Exists(myFileName)
                     If bolmyFileAll = True Then
                         On Error Resume Next
                         Process.Start(myFileName)
                         GoTo myMenuCommands
                     End If
-                    myFileName = myAllUsersDesktop & e.ClickedItem.Text.ToString & ".lnk"
+                    myFileName = myAllUsersDesktop & e.ClickedItem.Text & ".lnk"
                     bolmyFileAll = IO.File.Exists(myFileName)
                     If bolmyFileAll = True Then
                         On Error Resume Next
@@ -54,7 +54,7 @@ Partial Class frmMain
                         GoTo myMenuCommands
                     End If
                     'could be a folder
-                    myFileName = myUsersDesktop & e.ClickedItem.Text.ToString
+                    myFileName = myUsersDesktop & e.ClickedItem.Text
                     Dim bolmyFolder As Boolean = IO.Directory.Exists(myFileName)
                     If bolmyFolder = True Then
                         On Error Resume Next
@@ -62,25 +62,25 @@ Partial Class frmMain
                         GoTo myMenuCommands
                     End If
                     'could be a foler, for all users desktop
-                    myFileName = myAllUsersDesktop & e.ClickedItem.Text.ToString
+                    myFileName = myAllUsersDesktop & e.ClickedItem.Text
                     ' If this path does not exist, the error is skipped and control still reaches
                     ' the command matching.
                     On Error Resume Next
                     Process.Start(myFileName)
                     GoTo myMenuCommands
                 Else
-                    myFileName = myUsersDesktop & e.ClickedItem.Text.ToString
+                    myFileName = myUsersDesktop & e.ClickedItem.Text
                     On Error Resume Next
                     Process.Start(myFileName)
                     GoTo myMenuCommands
                 End If
                 If bolmyFUrl = False Then
-                    myFileName = myUsersDesktop & e.ClickedItem.Text.ToString & ".url"
+                    myFileName = myUsersDesktop & e.ClickedItem.Text & ".url"
                     On Error Resume Next
                     Process.Start(myFileName)
                     GoTo myMenuCommands
                 Else
-                    myFileName = myUsersDesktop & e.ClickedItem.Text.ToString & ".URL"
+                    myFileName = myUsersDesktop & e.ClickedItem.Text & ".URL"
                     On Error Resume Next
                     Process.Start(myFileName)
                     GoTo myMenuCommands
@@ -88,29 +88,29 @@ Partial Class frmMain
 
                 'maybe all user's desktop.
                 If bolmyFileDt = False Then
-                    myFileName = myAllUsersDesktop & e.ClickedItem.Text.ToString & ".lnk"
+                    myFileName = myAllUsersDesktop & e.ClickedItem.Text & ".lnk"
                     Dim bolmyFileAll As Boolean = IO.File.Exists(myFileName)
                     If bolmyFileAll = True Then
 
                     Else
-                        myFileName = myAllUsersDesktop & e.ClickedItem.Text.ToString
+                        myFileName = myAllUsersDesktop & e.ClickedItem.Text
                     End If
                     On Error Resume Next
                     Process.Start(myFileName)
                     GoTo myMenuCommands
                 Else
-                    myFileName = myAllUsersDesktop & e.ClickedItem.Text.ToString
+                    myFileName = myAllUsersDesktop & e.ClickedItem.Text
                     On Error Resume Next
                     Process.Start(myFileName)
                     GoTo myMenuCommands
                 End If
                 If bolmyFUrl = False Then
-                    myFileName = myAllUsersDesktop & e.ClickedItem.Text.ToString & ".url"
+                    myFileName = myAllUsersDesktop & e.ClickedItem.Text & ".url"
                     On Error Resume Next
                     Process.Start(myFileName)
                     GoTo myMenuCommands
                 Else
-                    myFileName = myAllUsersDesktop & e.ClickedItem.Text.ToString & ".URL"
+                    myFileName = myAllUsersDesktop & e.ClickedItem.Text & ".URL"
                     On Error Resume Next
                     Process.Start(myFileName)
                     GoTo myMenuCommands
@@ -127,19 +127,19 @@ Partial Class frmMain
         ' "Tools" and item "Notepad" the tries are <appdir>\Menus\Tools\Notepad and then
         ' <appdir>\Menus\Tools\Notepad.lnk. File and Help commands also pass through here as names
         ' that do not exist.
-        myFileName = My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & e.ClickedItem.Text.ToString
+        myFileName = My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & e.ClickedItem.Text
 
         bolmyFileDt = IO.File.Exists(myFileName)
         bolmyFUrl = IO.File.Exists(myFileName & ".URL")
 
         If bolmyFileDt = False Then
-            myFileName = My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & e.ClickedItem.Text.ToString & ".lnk"
+            myFileName = My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & e.ClickedItem.Text & ".lnk"
 
             ' used to test if a file is a directory
-            myFileDir = IO.Directory.Exists(My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & e.ClickedItem.Text.ToString)
+            myFileDir = IO.Directory.Exists(My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & e.ClickedItem.Text)
             ' A folder with the item's name takes priority over a .lnk of the same name.
             If myFileDir = True Then
-                myFileName = My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & e.ClickedItem.Text.ToString
+                myFileName = My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & e.ClickedItem.Text
             End If
             ' A failed start is ignored so that the command matching below still runs for built-in
             ' captions.
@@ -148,7 +148,7 @@ Partial Class frmMain
             GoTo myMenuCommands
 
         Else
-            myFileName = My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & e.ClickedItem.Text.ToString
+            myFileName = My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & e.ClickedItem.Text
             On Error Resume Next
             Process.Start(myFileName)
             GoTo myMenuCommands
@@ -156,11 +156,11 @@ Partial Class frmMain
 
 
         If bolmyFUrl = False Then
-            myFileName = My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & e.ClickedItem.Text.ToString & ".url"
+            myFileName = My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & e.ClickedItem.Text & ".url"
             On Error Resume Next
             Process.Start(myFileName)
         Else
-            myFileName = My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & e.ClickedItem.Text.ToString & ".URL"
+            myFileName = My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & e.ClickedItem.Text & ".URL"
             On Error Resume Next
             Process.Start(myFileName)
         End If
@@ -169,7 +169,7 @@ myMenuCommands:
 
         ' These captions are checked for every menu, so a shortcut saved under one of these names
         ' also runs that command.
-        Select Case e.ClickedItem.Text.ToString
+        Select Case e.ClickedItem.Text
 
             Case "Exit"
                 myFileExit = True
@@ -229,7 +229,7 @@ myMenuCommands:
 
             Case "Close"
 
-                MsgBox("You selected " & e.ClickedItem.Text.ToString)
+                MsgBox("You selected " & e.ClickedItem.Text)
 
             Case "Assign Menu Labels"
 
@@ -251,7 +251,7 @@ myMenuCommands:
             ' Matches an item whose caption is the current user name.
             Case UserName
 
-                MsgBox("You selected " & e.ClickedItem.Text.ToString)
+                MsgBox("You selected " & e.ClickedItem.Text)
 
             Case "Hide Desktop icons (Default)"
                 Dim DTHandle As Integer
@@ -274,11 +274,11 @@ myMenuCommands:
 
         ' About and Readme.txt are not in the Select above. Every branch here ends the sub, so
         ' control never falls into leftClickErr.
-        If e.ClickedItem.Text.ToString = "About" Then
+        If e.ClickedItem.Text = "About" Then
 
             frmAboutDKMC.Show()
             Exit Sub
-        ElseIf e.ClickedItem.Text.ToString = "Readme.txt" Then
+        ElseIf e.ClickedItem.Text = "Readme.txt" Then
             myFileName = My.Application.Info.DirectoryPath & "\Readme.txt"
             Process.Start(myFileName)
             Exit Sub
