@@ -18,7 +18,6 @@ Partial Friend Class frmMain
         ' With On Error GoTo FillErr and Resume Next, a failing step shows a message and the fill
         ' goes on with the next statement, so one bad entry does not stop the menu.
         On Error GoTo FillErr
-        Dim xx As Object
         Dim mypath As String
         Dim thedir() As String
         Dim CurrDir As String
@@ -26,7 +25,6 @@ Partial Friend Class frmMain
         Dim sCurrDir As String
         Dim i As Object
         Dim ik As Object
-        Dim lIcon As IntPtr
         Dim sh As SHFILEINFO
         Dim fIcon As Icon
         mypath = myAllUsersDesktop
@@ -62,23 +60,19 @@ Partial Friend Class frmMain
             sh = New SHFILEINFO()
             ' The image list is cleared every pass and holds only the current icon.
             ImageList1.Images.Clear()
-            Dim Index As Integer = 0
             ' The path is built by plain concatenation, so myAllUsersDesktop must end with a
             ' backslash, e.g. "...\Desktop\" & "Notepad.lnk".
             myFname = myAllUsersDesktop & ListBox1.Items.Item((ik - 1))
-            Dim name As String = myFname
 
             ' Asks the shell for the small icon of the file or folder; the handle comes back in
             ' sh.hIcon.
-            lIcon = SHGetFileInfo(myFname, 0, sh, Marshal.SizeOf(sh), (SHGFI.Icon Or SHGFI.SmallIcon))
+            SHGetFileInfo(myFname, 0, sh, Marshal.SizeOf(sh), (SHGFI.Icon Or SHGFI.SmallIcon))
             fIcon = System.Drawing.Icon.FromHandle(sh.hIcon)
             ImageList1.Images.Add(fIcon)
 
             If sCurrDir Like ("*.lnk") Then
-                Dim tmp As String
                 ' Drops the four characters of ".lnk", so "Notepad.lnk" shows as "Notepad".
-                tmp = VB.Left(sCurrDir, Len(sCurrDir) - 4)
-                ContextMenuStrip1.Items.Add(tmp)
+                ContextMenuStrip1.Items.Add(VB.Left(sCurrDir, Len(sCurrDir) - 4))
             Else
                 ContextMenuStrip1.Items.Add(sCurrDir)
             End If
@@ -119,7 +113,6 @@ FillErr:
     ''' </summary>
     Public Sub myFillMenuUserDesktop()
         On Error GoTo FillErr
-        Dim xx As Object
         Dim mypath As String
         Dim thedir() As String
         Dim CurrDir As String
@@ -127,7 +120,6 @@ FillErr:
         Dim sCurrDir As String
         Dim i As Object
         Dim ik As Object
-        Dim lIcon As IntPtr
         Dim sh As SHFILEINFO
         Dim fIcon As Icon
         mypath = myUsersDesktop
@@ -155,23 +147,19 @@ FillErr:
             sCurrDir = CStr(ListBox1.Items.Item((ik - 1)))
             sh = New SHFILEINFO()
             ImageList1.Images.Clear()
-            Dim Index As Integer = 0
             myFname = myUsersDesktop & ListBox1.Items.Item((ik - 1))
             If Not File.Exists(myFname) Then
                 myFname = myAllUsersDesktop & ListBox1.Items.Item((ik - 1))
             End If
 
-            Dim name As String = myFname
-            lIcon = SHGetFileInfo(myFname, 0, sh, Marshal.SizeOf(sh), (SHGFI.Icon Or SHGFI.SmallIcon))
+            SHGetFileInfo(myFname, 0, sh, Marshal.SizeOf(sh), (SHGFI.Icon Or SHGFI.SmallIcon))
             fIcon = System.Drawing.Icon.FromHandle(sh.hIcon)
             ImageList1.Images.Add(fIcon)
             DestroyIcon(sh.hIcon)
-            lIcon = SHGetFileInfo(myFname, 0, sh, Marshal.SizeOf(sh), (SHGFI.Icon Or SHGFI.SmallIcon))
+            SHGetFileInfo(myFname, 0, sh, Marshal.SizeOf(sh), (SHGFI.Icon Or SHGFI.SmallIcon))
             fIcon = System.Drawing.Icon.FromHandle(sh.hIcon)
             If sCurrDir Like ("*.lnk") Then
-                Dim tmp As String
-                tmp = VB.Left(sCurrDir, Len(sCurrDir) - 4)
-                ContextMenuStrip1.Items.Add(tmp)
+                ContextMenuStrip1.Items.Add(VB.Left(sCurrDir, Len(sCurrDir) - 4))
             Else
                 ContextMenuStrip1.Items.Add(sCurrDir)
             End If
@@ -203,9 +191,6 @@ FillErr:
 
     Public Sub fillMenu()
         Dim i As Object
-        Dim tmpName As String
-        Dim dtmp() As String
-        Dim tmp As String
         Dim tempName As String
 
         emptyMenu()
@@ -283,10 +268,7 @@ FillErr:
     ''' Load has registered the bar.
     ''' </summary>
     Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        Dim hWnd As Integer
         Dim W As Integer
-        Dim class_name As String
-        Dim caption As String
 
         If myFileExit = True Then
             If BarData.hWnd Then SHAppBarMessage(ABM_REMOVE, BarData)
@@ -339,7 +321,6 @@ FillErr:
         app.HideApplication()
 
         Dim vinfo As New OSVERSIONINFO
-        Dim i As Long
         Dim lMajorVersion As Long
         Dim lMinorVersion As Long
         Dim platform As Long
@@ -348,7 +329,7 @@ FillErr:
         ' before the call.
         vinfo.dwOSVersionInfoSize = Len(vinfo)
 
-        i = GetVersionEx(vinfo)
+        GetVersionEx(vinfo)
 
         lMajorVersion = vinfo.dwMajorVersion
         platform = vinfo.dwPlatformId

@@ -5,15 +5,9 @@ Partial Friend Class frmMain
 	Inherits System.Windows.Forms.Form
 
 	Private Sub frmMain_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
-		' MouseButtons flags are divided down to VB6 button numbers. For example, Left &H100000
-		' gives 1 and Right &H200000 gives 2. In the same way, Shift below becomes 1, Control 2
-		' and Alt 4.
-		Dim Button As Short = eventArgs.Button \ &H100000
 		Dim Msg As Object
-		Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
 		' This converts to twips. At 96 DPI one pixel is 15 twips, so 10 pixels become 150.
 		Dim X As Single = VB6.PixelsToTwipsX(eventArgs.X)
-		Dim Y As Single = VB6.PixelsToTwipsY(eventArgs.Y)
 		' Static keeps its value between mouse moves. The body runs only while it is False.
 		Static Lock As Boolean
 		Dim retVal As Integer
@@ -79,10 +73,6 @@ Partial Friend Class frmMain
 	End Sub
 	
 	Private Sub imgLogo_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles imgLogo.MouseMove
-		Dim Button As Short = eventArgs.Button \ &H100000
-		Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-		Dim X As Single = VB6.PixelsToTwipsX(eventArgs.X)
-		Dim Y As Single = VB6.PixelsToTwipsY(eventArgs.Y)
 		ToolTip1.SetToolTip(imgLogo, "FenreRo")
 	End Sub
 	
@@ -142,10 +132,6 @@ Partial Friend Class frmMain
     End Sub
 	
 	Private Sub lblmenu_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles lblmenu.MouseMove
-		Dim Button As Short = eventArgs.Button \ &H100000
-		Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-		Dim X As Single = VB6.PixelsToTwipsX(eventArgs.X)
-		Dim Y As Single = VB6.PixelsToTwipsY(eventArgs.Y)
 		Dim Index As Short = lblmenu.GetIndex(eventSender)
 		On Error Resume Next
 		' This records the menu label the pointer was last over.
@@ -189,10 +175,6 @@ Partial Friend Class frmMain
 	End Sub
 	
 	Private Sub lblTime_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles lblTime.MouseMove
-		Dim Button As Short = eventArgs.Button \ &H100000
-		Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-		Dim X As Single = VB6.PixelsToTwipsX(eventArgs.X)
-		Dim Y As Single = VB6.PixelsToTwipsY(eventArgs.Y)
 		' The tooltip is rebuilt on every move, so the long date is still correct after midnight.
 		ToolTip1.SetToolTip(lblTime, FormatDateTime(Today, DateFormat.LongDate))
 	End Sub
@@ -385,8 +367,6 @@ Item_Error:
         Dim res As Integer
 
         On Error GoTo Time_Error
-        Dim mytime As String
-        mytime = TimeOfDay
         lblTime.Text = TimeOfDay
         ' Only this last assignment is what the label shows, for example "2:05 PM" under a US
         ' culture.
@@ -476,8 +456,6 @@ Run_Error:
     End Sub
 
     Private Sub lblmenu_Click(ByRef Index As Short)
-        Dim Cancel As Object
-        Cancel = True
         Select Case Index
             Case 0
                

@@ -15,8 +15,7 @@ Partial Friend Class frmMain
         If File.Exists(My.Application.Info.DirectoryPath & "\Config\theme.os") = True Then
             Dim myfi As New FileInfo(My.Application.Info.DirectoryPath & "\Config\theme.os")
             Dim myread As StreamReader = myfi.OpenText
-            Dim strmyOS As String = myread.ReadLine
-            myOS = strmyOS
+            myOS = myread.ReadLine
             myread.Close()
             If myOS = "Color.RoyalBlue" Then
                 Me.BackgroundImage = Nothing
@@ -166,9 +165,8 @@ Again:
             If myCreatedLabels.Left + myCreatedLabels.Width + 50 > txtCmdLine.Left Then
                 MsgBox("Too many Menu Labels, please remove one.")
                 myfile2.Close()
-                Dim strmyFileNamepath As String = My.Application.Info.DirectoryPath & "\Config\menu.txt"
                 Dim myprocess As Process
-                myprocess = Process.Start(strmyFileNamepath)
+                myprocess = Process.Start(strmyFileName)
                 If myprocess IsNot Nothing Then
                     myprocess.WaitForExit()
                     myprocess.Close()
@@ -334,13 +332,11 @@ MyErr:
             Dim fileInfoData As New SHFILEINFO
             ImageList1.Images.Clear()
 
-            Dim iconindex As Integer = 0
             myFname = My.Application.Info.DirectoryPath & "\Menus\" & myMenuLabelName & "\" & (ListBox1.Items(x - 1))
 
-            Dim FileNameForSave As String = myFname
             ' Asks the shell for the small icon of each file or folder, so shortcuts show their
             ' target's icon.
-            Dim h As IntPtr = SHGetFileInfo(myFname, _
+            SHGetFileInfo(myFname, _
                                 FileAttributes.Normal, _
                                 fileInfoData, _
                                 Marshal.SizeOf(fileInfoData), _
@@ -352,8 +348,7 @@ MyErr:
             ' With the default binary compare, only a lowercase ".lnk" matches; "Mail.lnk" shows
             ' as "Mail".
             If Item Like "*.lnk" Then
-                Dim res1 As String = Microsoft.VisualBasic.Left(Item, Len(Item) - 4)
-                ContextMenuStrip1.Items.Add(res1)
+                ContextMenuStrip1.Items.Add(Microsoft.VisualBasic.Left(Item, Len(Item) - 4))
             Else
                 ContextMenuStrip1.Items.Add(Item)
             End If

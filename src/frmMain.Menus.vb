@@ -34,7 +34,6 @@ Partial Class frmMain
                 ' the user desktop, then name.lnk on the all-users desktop, then a folder on the
                 ' user desktop. Anything else is started from the all-users desktop unchecked.
                 myFileName = myUsersDesktop & e.ClickedItem.Text
-                Dim myFileDt As Boolean = True
 
                 bolmyFileDt = IO.File.Exists(myFileName)
                 bolmyFUrl = IO.File.Exists(myFileName & ".URL")
