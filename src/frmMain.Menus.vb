@@ -255,7 +255,7 @@ myMenuCommands:
             Case "Hide Desktop icons (Default)"
                 Dim DTHandle As Integer
                 ' SW_HIDE hides the Progman desktop window and SW_SHOW shows it again.
-                DTHandle = FindWindowEx(0&, 0&, "Progman", vbNullString) 'make sure there is a process for the desktop Progmen
+                DTHandle = FindWindowEx(0, 0, "Progman", vbNullString) 'make sure there is a process for the desktop Progmen
                 ShowWindow(DTHandle, SW_HIDE)    'hides the desktop icons
                 ' HideDT is stored as the text "True" or "False", not as a Boolean.
                 My.Settings.HideDT = "True"
@@ -263,7 +263,7 @@ myMenuCommands:
 
             Case "Show Desktop icons"
                 Dim DTHandle As Integer
-                DTHandle = FindWindowEx(0&, 0&, "Progman", vbNullString) 'make sure there is a process for the desktop Progmen
+                DTHandle = FindWindowEx(0, 0, "Progman", vbNullString) 'make sure there is a process for the desktop Progmen
                 ShowWindow(DTHandle, SW_SHOW)    'shows the desktop icons
                 My.Settings.HideDT = "False"
                 My.Settings.Save()
