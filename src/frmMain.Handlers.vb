@@ -6,14 +6,12 @@ Partial Friend Class frmMain
 
 	Private Sub frmMain_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
 		Dim Msg As Object
-		' This converts to twips. At 96 DPI one pixel is 15 twips, so 10 pixels become 150.
-		Dim X As Single = VB6.PixelsToTwipsX(eventArgs.X)
 		' Static keeps its value between mouse moves. The body runs only while it is False.
 		Static Lock As Boolean
 		Dim retVal As Integer
 		
 		' The shell's callback (uCallbackMessage 512, a mouse move) carries its message in X, in pixels.
-		Msg = VB6.TwipsToPixelsX(X)
+		Msg = eventArgs.X
 		If Not Lock Then
 			
 			bAutoHide = False
